@@ -435,10 +435,10 @@ namespace FcTempFanVCS
 			strFan[5] = "FAN6 : ";
 			strFan[6] = "FAN7 : ";
 			strFan[7] = "FAN8 : ";
-			subSetTemp();
-			subSetFan();
 			timer1.Interval = 10000;
 			timer1.Enabled = true;
+			subSetTemp();
+			subSetFan();
 		}
 
 		private void frmTempFan_Closed(object sender, System.EventArgs e)

@@ -80,14 +80,14 @@ Friend Class frmTempFan
         strFan(6) = "FAN7 : "
         strFan(7) = "FAN8 : "
 
+        '10秒のタイマー作動
+        Timer1.Interval = 10000
+        Timer1.Enabled = True
+
         '温度表示
         subSetTemp()
         'FAN回転数表示
         subSetFan()
-
-        '10秒のタイマー作動
-        Timer1.Interval = 10000
-        Timer1.Enabled = True
     End Sub
 #End Region
 

@@ -67,6 +67,13 @@ Public Class frmTempFanTests
     End Sub
 
     <Fact>
+    Public Sub FailedReadAtLoadStopsRefreshing()
+        Dim f = Open("fan 1 2 3 4 5 6 7 8" & vbLf)
+        Assert.Equal("NG", f._lblTemp_0.Text)
+        Assert.False(f.Timer1.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub OpensDriverInProgramFolderAndClosesItWithTheWindow()
         Directory.SetCurrentDirectory(Path.GetTempPath())
         Dim f = Open(Readings)
