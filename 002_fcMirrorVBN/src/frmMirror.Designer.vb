@@ -13,7 +13,7 @@ Partial Class frmMirror
     Private components As System.ComponentModel.IContainer
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents Timer1 As System.Windows.Forms.Timer
-    Public WithEvents lblAllow As System.Windows.Forms.Label
+    Public WithEvents lblArrow As System.Windows.Forms.Label
     Public WithEvents lblDrive2 As System.Windows.Forms.Label
     Public WithEvents lblDrive1 As System.Windows.Forms.Label
     Public WithEvents LedDrive2 As System.Windows.Forms.Label
@@ -27,7 +27,7 @@ Partial Class frmMirror
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmMirror))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.lblAllow = New System.Windows.Forms.Label
+        Me.lblArrow = New System.Windows.Forms.Label
         Me.lblDrive2 = New System.Windows.Forms.Label
         Me.lblDrive1 = New System.Windows.Forms.Label
         Me.LedDrive2 = New System.Windows.Forms.Label
@@ -39,20 +39,20 @@ Partial Class frmMirror
         '
         Me.Timer1.Interval = 1
         '
-        'lblAllow
+        'lblArrow
         '
-        Me.lblAllow.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
-        Me.lblAllow.BackColor = System.Drawing.SystemColors.Control
-        Me.lblAllow.Cursor = System.Windows.Forms.Cursors.Default
-        Me.lblAllow.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.lblAllow.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.lblAllow.Location = New System.Drawing.Point(98, 40)
-        Me.lblAllow.Name = "lblAllow"
-        Me.lblAllow.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblAllow.Size = New System.Drawing.Size(45, 19)
-        Me.lblAllow.TabIndex = 3
-        Me.lblAllow.Text = "Label1"
-        Me.lblAllow.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblArrow.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom), System.Windows.Forms.AnchorStyles)
+        Me.lblArrow.BackColor = System.Drawing.SystemColors.Control
+        Me.lblArrow.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblArrow.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.lblArrow.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblArrow.Location = New System.Drawing.Point(98, 40)
+        Me.lblArrow.Name = "lblArrow"
+        Me.lblArrow.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblArrow.Size = New System.Drawing.Size(45, 19)
+        Me.lblArrow.TabIndex = 3
+        Me.lblArrow.Text = "Label1"
+        Me.lblArrow.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblDrive2
         '
@@ -116,7 +116,7 @@ Partial Class frmMirror
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.ClientSize = New System.Drawing.Size(244, 88)
-        Me.Controls.Add(Me.lblAllow)
+        Me.Controls.Add(Me.lblArrow)
         Me.Controls.Add(Me.lblSmartState)
         Me.Controls.Add(Me.lblDrive2)
         Me.Controls.Add(Me.lblDrive1)

@@ -136,19 +136,19 @@ Partial Friend Class frmMirror
                     lblSmartState.Text = "Normal"
                     LedDrive1.BackColor = System.Drawing.Color.Lime
                     LedDrive2.BackColor = System.Drawing.Color.Lime
-                    lblAllow.Text = ""
+                    lblArrow.Text = ""
 
                 Case HDDSTS_ERR_DRV1
                     lblSmartState.Text = "DRIVE1 failure"
                     LedDrive1.BackColor = System.Drawing.Color.Red
                     LedDrive2.BackColor = System.Drawing.Color.Lime
-                    lblAllow.Text = ""
+                    lblArrow.Text = ""
 
                 Case HDDSTS_ERR_DRV2
                     lblSmartState.Text = "DRIVE2 failure"
                     LedDrive1.BackColor = System.Drawing.Color.Lime
                     LedDrive2.BackColor = System.Drawing.Color.Red
-                    lblAllow.Text = ""
+                    lblArrow.Text = ""
 
                 Case HDDSTS_RECON_1
                     ' If the progress call fails, the state text is shown without a percentage.
@@ -160,11 +160,11 @@ Partial Friend Class frmMirror
                     Else
                         lblSmartState.Text = "Currently copying(DRIVE1<-DRIVE2)"
                     End If
-                    ' The orange drive is the copy target; lblAllow points from the source toward
+                    ' The orange drive is the copy target; lblArrow points from the source toward
                     ' it.
                     LedDrive1.BackColor = System.Drawing.Color.Orange
                     LedDrive2.BackColor = System.Drawing.Color.Lime
-                    lblAllow.Text = "<<"
+                    lblArrow.Text = "<<"
 
                 Case HDDSTS_RECON_2
                     If FCSRASAPI_SUCCESS = fcsoftrasGetMirrorReconProgress(HDDSTS_PRI_MAS, mPro) Then
@@ -174,19 +174,19 @@ Partial Friend Class frmMirror
                     End If
                     LedDrive1.BackColor = System.Drawing.Color.Lime
                     LedDrive2.BackColor = System.Drawing.Color.Orange
-                    lblAllow.Text = ">>"
+                    lblArrow.Text = ">>"
 
                 Case HDDSTS_RECON_SKIP_1
                     lblSmartState.Text = "Skip recon(DRIVE1)"
                     LedDrive1.BackColor = System.Drawing.Color.Lime
                     LedDrive2.BackColor = System.Drawing.Color.Lime
-                    lblAllow.Text = ""
+                    lblArrow.Text = ""
 
                 Case HDDSTS_RECON_SKIP_2
                     lblSmartState.Text = "Skip recon(DRIVE2)"
                     LedDrive1.BackColor = System.Drawing.Color.Lime
                     LedDrive2.BackColor = System.Drawing.Color.Lime
-                    lblAllow.Text = ""
+                    lblArrow.Text = ""
 
                 Case HDDSTS_PATROLRD
                     If FCSRASAPI_SUCCESS = fcsoftrasGetMirrorReconProgress(HDDSTS_PRI_MAS, mPro) Then
@@ -196,13 +196,13 @@ Partial Friend Class frmMirror
                     End If
                     LedDrive1.BackColor = System.Drawing.Color.Lime
                     LedDrive2.BackColor = System.Drawing.Color.Lime
-                    lblAllow.Text = ""
+                    lblArrow.Text = ""
 
             End Select
         Else
             'not mirror board
             lblSmartState.Text = "None mirror board"
-            lblAllow.Text = ""
+            lblArrow.Text = ""
             LedDrive1.BackColor = System.Drawing.Color.White
             LedDrive2.BackColor = System.Drawing.Color.White
         End If

@@ -30,7 +30,7 @@ Public Class frmMirrorTests
         Assert.Equal(text, f.lblSmartState.Text)
         Assert.Equal(led1, f.LedDrive1.BackColor.Name)
         Assert.Equal(led2, f.LedDrive2.BackColor.Name)
-        Assert.Equal(arrow, f.lblAllow.Text)
+        Assert.Equal(arrow, f.lblArrow.Text)
     End Sub
 
     <Theory>
