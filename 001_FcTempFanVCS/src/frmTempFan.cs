@@ -33,13 +33,13 @@ namespace FcTempFanVCS
 		public System.Windows.Forms.Label _lblFan_7;
 		private System.Windows.Forms.Label[] lblTempAry;
 		private System.Windows.Forms.Label[] lblFanAry;
-		[DllImport("FcsrasapiP.dll")]
+		[DllImport("FcSrasapiP.dll")]
 		private static extern int fcsoftrasOpenP();
-		[DllImport("FcsrasapiP.dll")]
+		[DllImport("FcSrasapiP.dll")]
 		private static extern int fcsoftrasCloseP();
-		[DllImport("FcsrasapiP.dll")]
+		[DllImport("FcSrasapiP.dll")]
 		private static extern int fcsoftrasGetTempP([MarshalAs(UnmanagedType.SafeArray)] ref byte[] byteData);
-		[DllImport("FcsrasapiP.dll")]
+		[DllImport("FcSrasapiP.dll")]
 		private static extern int fcsoftrasGetFanP([MarshalAs(UnmanagedType.SafeArray)] ref byte[] byteData);
 
 		private string[] strTemp = new string [8];
