@@ -138,7 +138,7 @@ Friend Class frmTempFan
             For i = 0 To 7 Step 1
                 ' Each fan speed is two bytes, low byte first, starting at index 1. For example,
                 ' bytes 16 and 11 give 16 + 11 * 256 = 2832.
-                lblFanAry(i).Text = strFan(i) & CInt(buff(i * 2 + 1) + buff(i * 2 + 2) * 256)
+                lblFanAry(i).Text = strFan(i) & (buff(i * 2 + 1) + buff(i * 2 + 2) * 256)
             Next
         Else
             lblFanAry(0).Text = "NG"
