@@ -91,8 +91,8 @@ namespace FcTempFanVCS.Tests
 		[Fact]
 		public void FailedReadAtLoadStopsRefreshing()
 		{
-			Open("fan 1 2 3 4 5 6 7 8\n");
-			Assert.Equal("NG", form._lblTemp_0.Text);
+			var f = Open("fan 1 2 3 4 5 6 7 8\n");
+			Assert.Equal("NG", f._lblTemp_0.Text);
 			Assert.False(Timer1.Enabled);
 		}
 
